@@ -38,6 +38,12 @@ Friend Class Config
 
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
 
+        ' Empty or non-numeric text keeps the dialog open and the fields as they were.
+        If Not IsNumeric(TextVoltHigh.Text) Or Not IsNumeric(TextVoltLow.Text) Or Not IsNumeric(TextDoBit.Text) Then
+            MsgBox("数値を入力してください。", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
+
         If CheckStop.Checked Then
             m_StopMode = 0
         Else
@@ -56,8 +62,7 @@ Friend Class Config
             m_AlarmEdge = 1
         End If
 
-        ' Empty, non-numeric or out-of-Short-range text throws here, after the fields above are
-        ' already overwritten; "3.6" rounds to 4.
+        ' Text outside the Short range still throws here; "3.6" rounds to 4.
         m_AlarmBit = CShort(TextDoBit.Text)
 
         Me.DialogResult = System.Windows.Forms.DialogResult.OK

@@ -108,9 +108,16 @@ Public Class FormTests
         Configure(Sub(Dialog)
                       Shown = String.Join(" ", Dialog.TextVoltHigh.Text, Dialog.TextVoltLow.Text, Dialog.TextDoBit.Text, Dialog.RadioFalling.Checked)
                       Dialog.TextVoltHigh.Text = "1"
+                      Dialog.TextDoBit.Text = ""
+                      Dialog.CheckStop.Checked = False
+                      Dim Box As New Timer With {.Interval = 20, .Enabled = True}	'closes the message box that OK shows
+                      AddHandler Box.Tick, Sub() If Application.OpenForms.Count = 3 Then Box.Stop() : Application.OpenForms(2).Close()
+                      Dialog.ButtonOK.PerformClick()
+                      Box.Dispose()
+                      Shown &= " " & Dialog.Visible & Dialog.m_StopMode
                       Dialog.ButtonCancel.PerformClick()
                   End Sub)
-        Assert.Equal("5 -2.5 2 True", Shown)
+        Assert.Equal("5 -2.5 2 True True0", Shown)
         Assert.Equal("リミット・アラーム設定をキャンセルしました。" & vbNewLine, Main.TextInf.Text)
         Assert.Equal({"5.000V", ""}, {Main.LabelHigh.Text, Written()})
     End Sub
