@@ -188,6 +188,11 @@ Partial Friend Class eTest_CheckDC_LowSpeed
 
         'アナログ値を取り込む（ボード上のレンジ）
         ret = AioSingleAiEx(m_Id, m_Channel, volt)
+        If ret <> 0 Then
+            Timer1.Enabled = False
+            ErrorHandler("AioSingleAiEx", ret)
+            Exit Sub
+        End If
 
         '現在値の表示
         LabelCurrent.Text = Format(volt, "#0.000V")
@@ -286,8 +291,8 @@ Partial Friend Class eTest_CheckDC_LowSpeed
     End Sub
 
     ''' <summary>
-    ''' Appends the function name, return code and driver message to TextInf. Callers clear TextInf
-    ''' first, so only the latest operation's messages show.
+    ''' Appends the function name, return code and driver message to TextInf. The buttons clear
+    ''' TextInf first, so only the latest operation's messages show; a failed read adds to the run's.
     ''' </summary>
     Private Sub ErrorHandler(ByVal FuncName As String, ByVal RetCode As Integer)
         Dim ErrStr As New System.Text.StringBuilder("", 256)

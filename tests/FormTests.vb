@@ -137,6 +137,10 @@ Public Class FormTests
 
     <Fact>
     Public Sub FreeRun_ShowsTheReadingAndItsLineAndCountsNothing()
+        Main.ButtonFreeRun.PerformClick()	'before 初期化処理 the read fails
+        Sample("5")
+        Assert.Equal({"0.000V", "False"}, {Main.LabelCurrent.Text, CStr(Main.Timer1.Enabled)})
+        Assert.Contains("関数AioSingleAiExでエラーが発生しました。" & vbNewLine & "エラーコード：10002", Main.TextInf.Text)
         Initialize()
         Main.ButtonFreeRun.PerformClick()
         Sample("0")
