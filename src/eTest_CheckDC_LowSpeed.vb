@@ -202,6 +202,7 @@ Partial Friend Class eTest_CheckDC_LowSpeed
         'イメージオブジェクトの生成
         b = New System.Drawing.Bitmap(Graph.Size.Width, Graph.Size.Height)
         'PictureBox にイメージオブジェクトをセット
+        If Graph.Image IsNot Nothing Then Graph.Image.Dispose()
         Graph.Image = b
         'Graphics オブジェクト生成
         g = Graphics.FromImage(Graph.Image)
