@@ -147,6 +147,8 @@ Partial Friend Class eTest_CheckDC_LowSpeed
         'アラームカウンタの初期化
         m_AlarmHigh = 0
         m_AlarmLow = 0
+        LabelAlarmHigh.Text = CStr(m_AlarmHigh)
+        LabelAlarmLow.Text = CStr(m_AlarmLow)
 
         'タイマースタート
         Timer1.Interval = m_Interval

@@ -193,7 +193,7 @@ Public Class FormTests
 
         ConfigureContinueMode(Alarm:=False)
         Main.ButtonStart.PerformClick()
-        Written()
+        Assert.Equal({"0", DoBit(0, 0)}, {Main.LabelAlarmHigh.Text, Written()})
         Sample("11")
         Sample("0")
         Assert.Equal({"1", ""}, {Main.LabelAlarmHigh.Text, Written()})
