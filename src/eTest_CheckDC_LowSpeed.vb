@@ -183,7 +183,7 @@ Partial Friend Class eTest_CheckDC_LowSpeed
         Dim volt As Single				'入力データ格納変数
         Dim data As Short				'出力データ格納変数
         Dim b As System.Drawing.Bitmap	'画像オブジェクト（1ラインの白）
-        Dim x, y As Integer			'座標格納変数
+        Dim y As Integer				'座標格納変数
         Dim g As System.Drawing.Graphics		'Graphics オブジェクト
         Dim OverFlag As Boolean			'オーバー状態発生フラグ
         Dim p As Object		'Pen オブジェクト
