@@ -186,7 +186,7 @@ Partial Friend Class eTest_CheckDC_LowSpeed
         Dim y As Integer				'座標格納変数
         Dim g As System.Drawing.Graphics		'Graphics オブジェクト
         Dim OverFlag As Boolean			'オーバー状態発生フラグ
-        Dim p As Object		'Pen オブジェクト
+        Dim p As System.Drawing.Pen	'Pen オブジェクト
 
         'アナログ値を取り込む（ボード上のレンジ）
         ret = AioSingleAiEx(m_Id, m_Channel, volt)
